@@ -1,0 +1,22 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Namespace PictureTool
+Public Class CtlNum
+    Inherits Label
+    ''' <summary>
+    ''' Base painting is skipped, so Text is drawn only once, over the badge.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Dim b As Brush = New SolidBrush(Color.FromArgb(228, 108, 10))
+        e.Graphics.DrawImage(DirectCast(ImageResources.ImageAssets.Bitmap09(), Image), 1, 1, 19, 19)
+        Dim numFont = New Font("Segoe UI", 11, FontStyle.Bold)
+        e.Graphics.DrawString(Text, numFont, Brushes.White, 4.0F, 2.0F)
+    End Sub
+    Public Sub New()
+        BackColor = Color.Transparent
+        ' Fixed size, so text length doesn't resize the badge.
+        MyBase.AutoSize = False
+    End Sub
+End Class
+End Namespace
