@@ -329,7 +329,7 @@ Namespace ExcelImageTools
                 MessageLogger.ShowError(strFileFullName & "出错：" & ex.Message)
                 Dbg.AddMsg("设置图片" & ex.Message & "： " & strFileFullName)
             End Try
-            Return True
+            Return False
         End Function
 
 #End Region
