@@ -520,6 +520,7 @@ Namespace ExcelImageTools
             g.Dispose()
 
             gp.Dispose()
+            mt.Dispose()
 
             Return bmp
 
