@@ -8,13 +8,11 @@ Public Class CtlNum
     ''' Base painting is skipped, so Text is drawn only once, over the badge.
     ''' </summary>
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        Dim b As Brush = New SolidBrush(Color.FromArgb(228, 108, 10))
-        Dim badge = ImageResources.ImageAssets.Bitmap09()
-        e.Graphics.DrawImage(DirectCast(badge, Image), 1, 1, 19, 19)
+        Dim badge = ImageResources.ImageAssets.NumberBadge()
+        e.Graphics.DrawImage(badge, 1, 1, 19, 19)
         Dim numFont = New Font("Segoe UI", 11, FontStyle.Bold)
         e.Graphics.DrawString(Text, numFont, Brushes.White, 4.0F, 2.0F)
         numFont.Dispose()
-        b.Dispose()
         badge.Dispose()
     End Sub
     Public Sub New()
