@@ -128,7 +128,7 @@ Namespace ImageResources
         '''<summary>
         '''  查詢類似 (Bitmap) 的資源。
         '''</summary>
-        Friend ReadOnly Property Bitmap09() As System.Drawing.Bitmap
+        Friend ReadOnly Property NumberBadge() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(FontResources.FontCatalog.RkEceq4fSV(218), resourceCultureInfo)
                 Return CType(obj,System.Drawing.Bitmap)
