@@ -31,8 +31,6 @@ Namespace ExcelImageTools
             Dim nWidth As Integer
             Dim nHeight As Integer
 
-            Dim errStr As String = ""
-
             '真实尺寸
             Dim realHeight As Double = bExcelRange.Height  '矩形框尺寸
             Dim realWidth As Double = bExcelRange.Width
@@ -149,8 +147,6 @@ Namespace ExcelImageTools
             Dim nWidth As Integer
             Dim nHeight As Integer
 
-            Dim errStr As String = ""
-
             '真实尺寸
             Dim realHeight As Double = rngPictureCell.Height  '矩形框尺寸
             Dim realWidth As Double = rngPictureCell.Width
@@ -183,14 +179,14 @@ Namespace ExcelImageTools
                     realHeight = UnitHelper.Px2Pound(nHeight)   '矩形框尺寸
                     realWidth = UnitHelper.Px2Pound(nWidth)
                 ElseIf sizeType = ExcelPictureSizeType.CellSize Then '按单元格大小     
-                    realHeight = rngPictureCell.Height - CInt(IIf(resizeCol, 1, 0)) '矩形框尺寸
-                    realWidth = rngPictureCell.Width - CInt(IIf(resizeCol, 1, 0))
+                    realHeight = rngPictureCell.Height - IIf(resizeCol, 1, 0) '矩形框尺寸
+                    realWidth = rngPictureCell.Width - IIf(resizeCol, 1, 0)
                 ElseIf sizeType = ExcelPictureSizeType.CellHeight Then '按单元格高，宽度适应(保持比例)
-                    realHeight = rngPictureCell.Height - CInt(IIf(resizeCol, 1, 0)) '矩形框尺寸
-                    realWidth = nWidth / nHeight * realHeight - CInt(IIf(resizeCol, 1, 0))   '矩形框尺寸
+                    realHeight = rngPictureCell.Height - IIf(resizeCol, 1, 0) '矩形框尺寸
+                    realWidth = nWidth / nHeight * realHeight - IIf(resizeCol, 1, 0)   '矩形框尺寸
                 ElseIf sizeType = ExcelPictureSizeType.CellWidth Then
-                    realWidth = rngPictureCell.Width - CInt(IIf(resizeCol, 1, 0))
-                    realHeight = nHeight / nWidth * realWidth - CInt(IIf(resizeCol, 1, 0))
+                    realWidth = rngPictureCell.Width - IIf(resizeCol, 1, 0)
+                    realHeight = nHeight / nWidth * realWidth - IIf(resizeCol, 1, 0)
                 ElseIf sizeType = ExcelPictureSizeType.FixedSize Then '使用固定大小
                     If fixedScale Then '使用固定大小，并且按照比例
                         realHeight = UnitHelper.Px2Pound(fixedHeight)
@@ -259,8 +255,6 @@ Namespace ExcelImageTools
         Public Shared Function SetCellCommentPicture(ByVal bExcelRange As Excel.Range, ByVal strFileFullName As String, ByVal sizeType As ExcelPictureSizeType, ByVal fixedHeight As Double, ByVal fixedWidth As Double, ByVal fixedScale As Boolean) As Boolean
             ' Reads only the pixel size of the file. The picture itself goes into the comment fill
             ' further down.
-            Dim errStr As String = ""
-
             '原始尺寸
             Dim nWidth As Integer = 0 '宽度像素
             Dim nHeight As Integer = 0 '高度像素
@@ -449,8 +443,7 @@ Namespace ExcelImageTools
                 Clipboard.Clear()
                 shp.CopyPicture(Excel.XlPictureAppearance.xlScreen, Excel.XlCopyPictureFormat.xlBitmap)
                 If Clipboard.GetDataObject().GetDataPresent(DataFormats.Bitmap) Then
-                    Dim img As Image = Clipboard.GetImage()
-                    Return img
+                    Return Clipboard.GetImage()
                 End If
             End If
             Return Nothing
