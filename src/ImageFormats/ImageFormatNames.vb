@@ -17,7 +17,7 @@ Friend Class ImageFormatNames
     Dim names As New Dictionary(Of Guid, String)
 
     Dim properties As PropertyInfo() = GetType(ImageFormat).GetProperties(BindingFlags.[Static] Or BindingFlags.[Public])
-    For Each [property] As System.Reflection.PropertyInfo In properties
+    For Each [property] As PropertyInfo In properties
       Dim value = TryCast([property].GetValue(Nothing, Nothing), ImageFormat)
       If value Is Nothing Then
         Continue For
@@ -31,8 +31,8 @@ Friend Class ImageFormatNames
     Return names
   End Function
 
-  Public Shared Function GetFormatName(ByVal b As Image) As [String]
-    Dim format As ImageFormat = b.RawFormat
+  Public Shared Function GetFormatName(ByVal img As Image) As String
+    Dim format As ImageFormat = img.RawFormat
     ' The lookup is by Guid, not by instance, so an unknown format gives an empty string.
     If FormatNames.ContainsKey(format.Guid) Then
       Return FormatNames(format.Guid)
